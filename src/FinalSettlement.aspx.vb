@@ -39,6 +39,7 @@ Partial Class Insurance_FinalSettlement
                 strMarking = IIf(IsDBNull(dt.Rows(0).Item("ProcMarking")), "", dt.Rows(0).Item("ProcMarking"))
             End If
             hdnMarking.Value = strMarking
+            CheckRights()
 
             BindGrid("P")
             txtRecpNo.Focus()
@@ -168,7 +169,7 @@ Partial Class Insurance_FinalSettlement
             hdRcn_Amount = DirectCast(RptItemDetails.Items(i).FindControl("hidrcnamt"), HtmlInputHidden)
             hdRcn_Etcamt = DirectCast(RptItemDetails.Items(i).FindControl("hidRcn_Etcamt"), HtmlInputHidden)
             If chkFinish.Checked = True Then
-                If txtRemarks.Text = "" Then
+                If txtRemarks.Text.Trim = "" Then
                     RunScript("ShowError('Warning','Enter remarks at row " & i + 1 & " ');", False)
                     Exit Sub
                 End If

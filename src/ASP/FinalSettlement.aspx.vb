@@ -7,6 +7,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Partial Public Class insurance_finalsettlement_aspx
         Inherits Global.Insurance_FinalSettlement
+        Implements System.Web.SessionState.IRequiresSessionState
 
         ''' <summary>
         ''' Shared state is filled by the first instance only. Later instances in the same
