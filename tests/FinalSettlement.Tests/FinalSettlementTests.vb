@@ -162,19 +162,18 @@ Public Class FinalSettlementTests
         Dim chromium As New ProcessStartInfo("chromium", "--headless --no-sandbox --disable-gpu --disable-background-networking --no-first-run" &
                                              " --user-data-dir=" & Path.Combine(site.Site, "chromium") & " --dump-dom """ & signIn & """") With {
             .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
-        Dim run As Process = Process.Start(chromium)
-        run.BeginErrorReadLine()
-        Dim dom As String = run.StandardOutput.ReadToEnd()
-        run.WaitForExit()
+        Dim dumpDom = Function()
+                          Dim run As Process = Process.Start(chromium)
+                          run.BeginErrorReadLine()
+                          Return run.StandardOutput.ReadToEnd()
+                      End Function
+        Dim dom As String = dumpDom()
         Assert.Contains(">1000.00</td>", dom)
         Assert.Contains(">900.50</td>", dom)
         Assert.Contains(">0.00</td>", dom)
         Assert.DoesNotContain("divErrorMessage"" style=""display: block", dom)
         site.Sql("DELETE FROM Receipt")
-        run = Process.Start(chromium)
-        run.BeginErrorReadLine()
-        dom = run.StandardOutput.ReadToEnd()
-        run.WaitForExit()
+        dom = dumpDom()
         Assert.Matches("<div id=""divErrorMessage"" style=""display: block;"">\s*No data available.\s*</div>", dom)
     End Sub
 
