@@ -169,7 +169,7 @@ Partial Class Insurance_FinalSettlement
             hdRcn_Amount = DirectCast(RptItemDetails.Items(i).FindControl("hidrcnamt"), HtmlInputHidden)
             hdRcn_Etcamt = DirectCast(RptItemDetails.Items(i).FindControl("hidRcn_Etcamt"), HtmlInputHidden)
             If chkFinish.Checked = True Then
-                If txtRemarks.Text.Trim = "" Then
+                If txtRemarks.Text = "" Then
                     RunScript("ShowError('Warning','Enter remarks at row " & i + 1 & " ');", False)
                     Exit Sub
                 End If

@@ -73,7 +73,7 @@ Public Class FinalSettlementTests
         Dim remarks As String = "RptItemDetails$ctl01$txtRemarks=short"
         user.Post(Save)
         Assert.Equal({"Warning|Select any receipt for finish"}, user.Messages())
-        user.Post(tick, Save)
+        user.Post(tick, "RptItemDetails$ctl01$txtRemarks=", Save)
         Assert.Equal({"Warning|Enter remarks at row 1"}, user.Messages())
         user.Post(tick, remarks, "RptItemDetails$ctl01$txtRefundAmt=50.01", Save)
         Assert.Equal({"Warning|Refund amount cannot be greater than  50.00 At Row 1"}, user.Messages())
