@@ -111,7 +111,7 @@ Partial Class Insurance_FinalSettlement
                 RptItemDetails.DataSource = dtGrid
                 RptItemDetails.DataBind()
                 txtRecpNo.Focus()
-                Exit Sub
+                If mode <> "U" Then Exit Sub
             End If
 
             If mode = "U" Then
@@ -221,7 +221,7 @@ Partial Class Insurance_FinalSettlement
         If retValue = "Success" Then
             BindGrid("U")
         Else
-            RunScript("ShowError('Error','" & retValue & "');", False)
+            RunScript("ShowError('Error','" & HttpUtility.JavaScriptStringEncode(retValue) & "');", False)
         End If
 
     End Sub

@@ -23,21 +23,21 @@ Namespace Cylaza.Mediware.CAS.Core
         End Function
 
         ''' <summary>
-        ''' Stores every receipt in dto as finally settled, all or none. Returns "Success", or the
-        ''' error's message.
+        ''' Stores every receipt in dto as finally settled, all or none: a receipt settled meanwhile
+        ''' (by another user's save) fails the save. Returns "Success", or the error's message.
         ''' </summary>
         Public Function SaveFinalStatement(ByVal dto As FinalSettlementDto) As String
             Try
                 Using con As SqliteConnection = Connect(), tran As SqliteTransaction = con.BeginTransaction()
                     For i As Integer = 0 To dto.rccslno.Count - 1
                         Using cmd As New SqliteCommand("UPDATE Receipt SET Final_Status = 1, Refund_Amt = @refund, Final_Remarks = @remarks," &
-                                                       " Final_User = @user, Marking = @marking WHERE Rcc_Slno = @rccslno", con, tran)
+                                                       " Final_User = @user, Marking = @marking WHERE Rcc_Slno = @rccslno AND Final_Status = 0", con, tran)
                             cmd.Parameters.AddWithValue("@refund", Val(dto.RefundAmt(i)))
                             cmd.Parameters.AddWithValue("@remarks", dto.Remarks(i))
                             cmd.Parameters.AddWithValue("@user", dto.Sessionid(i))
                             cmd.Parameters.AddWithValue("@marking", dto.marking(i))
                             cmd.Parameters.AddWithValue("@rccslno", dto.rccslno(i))
-                            cmd.ExecuteNonQuery()
+                            If cmd.ExecuteNonQuery() = 0 Then Throw New InvalidOperationException("A selected receipt is already settled.")
                         End Using
                     Next
                     tran.Commit()

@@ -63,6 +63,10 @@ Public Class FinalSettlementTests
         Assert.Equal({"000102"}, user.Receipts())
         Assert.Equal("1|cheque short|50.0|U1|Y", site.Sql("SELECT Final_Status || '|' || Final_Remarks || '|' || Refund_Amt || '|' || Final_User || '|' || Marking FROM Receipt WHERE Rcc_Slno = 1"))
         Assert.Equal(0L, site.Sql("SELECT Final_Status FROM Receipt WHERE Rcc_Slno = 2"))
+        ' The last pending receipt: the list empties, and the save is still confirmed.
+        user.Post("RptItemDetails$ctl01$chkFinish=on", "RptItemDetails$ctl01$txtRemarks=paid", Save)
+        Assert.Empty(user.Receipts())
+        Assert.Equal("Success|Data saved.", user.Messages().Last())
     End Sub
 
     <Fact>
@@ -87,14 +91,22 @@ Public Class FinalSettlementTests
         site.AddReceipt(1, 100, 100, 0)
         site.AddReceipt(2, 200, 200, 0)
         site.Sql("CREATE TRIGGER LockReceipt BEFORE UPDATE ON Receipt WHEN NEW.Rcc_Slno = 2 BEGIN SELECT RAISE(ABORT, 'receipt 2 is locked'); END")
+        Dim user As Browser = SignedIn()
         Try
-            Dim user As Browser = SignedIn()
             user.Post("RptItemDetails$ctl01$chkFinish=on", "RptItemDetails$ctl01$txtRemarks=a", "RptItemDetails$ctl02$chkFinish=on", "RptItemDetails$ctl02$txtRemarks=b", Save)
-            Assert.Equal(1, user.Messages().Count(Function(m) m.StartsWith("Error|") AndAlso m.Contains("receipt 2 is locked")))
+            Dim message As String = user.Messages().Single(Function(m) m.StartsWith("Error|"))
+            Assert.Contains("receipt 2 is locked", message)
+            ' A line break inside the script's string would stop the script before it shows the message.
+            Assert.DoesNotContain(vbLf, message)
             Assert.Equal(0L, site.Sql("SELECT COUNT(*) FROM Receipt WHERE Final_Status = 1"))
         Finally
             site.Sql("DROP TRIGGER LockReceipt")
         End Try
+        ' Another user's save finished receipt 1 after this page listed it: that save stands.
+        site.Sql("UPDATE Receipt SET Final_Status = 1, Final_Remarks = 'by another user' WHERE Rcc_Slno = 1")
+        user.Post("RptItemDetails$ctl01$chkFinish=on", "RptItemDetails$ctl01$txtRemarks=a", Save)
+        Assert.Equal({"Error|A selected receipt is already settled."}, user.Messages())
+        Assert.Equal("by another user", site.Sql("SELECT Final_Remarks FROM Receipt WHERE Rcc_Slno = 1"))
     End Sub
 
     <Fact>
@@ -153,6 +165,9 @@ Public Class FinalSettlementTests
         Assert.Contains("Method : BindGrid , Exception: ", log)
         Assert.Contains("ReceiptBill", log)
         Assert.Contains("Exception Path : " & Page & "&probe=log", log)
+        ' Neither the log nor the database is served.
+        Assert.Equal(HttpStatusCode.NotFound, New Browser(site.BaseUrl).Open("/App_Data/ErrorLog.txt").StatusCode)
+        Assert.Equal(HttpStatusCode.NotFound, New Browser(site.BaseUrl).Open("/App_Data/CAS.db").StatusCode)
     End Sub
 
     <Fact>
