@@ -17,6 +17,8 @@ mkdir -p "$SITE/App_Data"
 [ -f "$SITE/App_Data/CAS.db" ] || sqlite3 "$SITE/App_Data/CAS.db" < src/Schema.sql
 
 run=$(mktemp -d)
+# nginx's workers (nobody, when started as root) keep large request bodies in its temporary folders.
+chmod 755 "$run"
 sed -e "s|@PORT@|$PORT|; s|@FCGI_PORT@|$FCGI_PORT|; s|@SITE@|$SITE|" nginx.conf > "$run/nginx.conf"
 fastcgi-mono-server4 /applications=/:"$SITE" /socket=tcp:127.0.0.1:"$FCGI_PORT" &
 mono_pid=$!

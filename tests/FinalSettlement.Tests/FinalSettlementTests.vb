@@ -44,13 +44,15 @@ Public Class FinalSettlementTests
 
     <Fact>
     Public Sub SearchPadsTheReceiptNumberAndAnEmptyBoxListsAll()
-        site.AddReceipt(1, 100, 100, 0)
-        site.AddReceipt(25, 100, 100, 0)
+        ' A list long enough that its postback outgrows nginx's memory buffer for request bodies.
+        For rccSlno As Integer = 1 To 40
+            site.AddReceipt(rccSlno, 100, 100, 0)
+        Next
         Dim user As Browser = SignedIn()
         user.Post("txtRecpNo=125", "btsearch=Search[Alt+R]")
         Assert.Equal({"000125"}, user.Receipts())
         user.Post("txtRecpNo=", "btsearch=Search[Alt+R]")
-        Assert.Equal({"000101", "000125"}, user.Receipts())
+        Assert.Equal(Enumerable.Range(101, 40).Select(Function(n) n.ToString("000000")), user.Receipts())
     End Sub
 
     <Fact>
