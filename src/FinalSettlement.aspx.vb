@@ -72,10 +72,9 @@ Partial Class Insurance_FinalSettlement
 
     Sub BindGrid(ByVal mode As String, Optional ByVal recpno As String = "")
         Dim dtGrid As New DataTable
-        Dim dtbye As New DataTable, dtdis As New DataTable
         Dim sno As Double
         Dim chkStatus As String
-        Dim chdVal, penVal, difVal, difVal2 As Double
+        Dim chdVal, difVal, difVal2 As Double
         Try
             decFormat = objLogin.FormatDecimal(erstring)
             dtGrid = insbll.GetFInalSettlementData(BatchNo)
@@ -228,7 +227,6 @@ Partial Class Insurance_FinalSettlement
 
     Protected Sub lnkInvNo_Click(sender As Object, e As EventArgs)
         Dim lnkBtn As LinkButton
-        Dim item As DataGridItem = CType(sender, Control).NamingContainer
         lnkBtn = DirectCast(sender, LinkButton)
         Response.Redirect("SettledInvoiceView.aspx?Nsubmenuid=" & Request.QueryString("Nsubmenuid") & "&Rcc_Slno=" & lnkBtn.CommandArgument & "&Rc_No=" & lnkBtn.Text & "&Submenuid=" & Request.QueryString("Submenuid") & "")
     End Sub
