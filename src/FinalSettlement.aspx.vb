@@ -72,7 +72,7 @@ Partial Class Insurance_FinalSettlement
 
     Sub BindGrid(ByVal mode As String, Optional ByVal recpno As String = "")
         Dim dtGrid As New DataTable
-        Dim sno As Double
+        Dim chqVal As Double
         Dim chkStatus As String
         Dim chdVal, difVal, difVal2 As Double
         Try
@@ -87,10 +87,10 @@ Partial Class Insurance_FinalSettlement
                 hidRowCount.Value = dtGrid.Rows.Count + 1
                 For rowcount As Integer = 0 To RptItemDetails.Items.Count - 1
                     chkStatus = IIf(IsDBNull(RptItemDetails.Items(rowcount).Cells(0).Text), "", RptItemDetails.Items(rowcount).Cells(0).Text)
-                    sno = Val(IIf(IsDBNull(RptItemDetails.Items(rowcount).Cells(8).Text), 0, RptItemDetails.Items(rowcount).Cells(8).Text))
+                    chqVal = Val(IIf(IsDBNull(RptItemDetails.Items(rowcount).Cells(8).Text), 0, RptItemDetails.Items(rowcount).Cells(8).Text))
                     chdVal = Val(IIf(IsDBNull(RptItemDetails.Items(rowcount).Cells(9).Text), 0, RptItemDetails.Items(rowcount).Cells(9).Text))
                     chdVal = chdVal + Val(IIf(IsDBNull(RptItemDetails.Items(rowcount).Cells(10).Text), 0, RptItemDetails.Items(rowcount).Cells(10).Text))
-                    difVal = Val(Format(sno, "#####.00"))
+                    difVal = Val(Format(chqVal, "#####.00"))
                     difVal2 = Val(Format(chdVal, "#####.00"))
 
                     If difVal <> difVal2 Then
